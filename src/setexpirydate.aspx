@@ -1,4 +1,4 @@
-<%@ page language="VB" enableeventvalidation="true" autoeventwireup="false" codefile="setexpirydate.aspx.vb" inherits="admin_privilegedaccounts_setexpirydate" viewstateencryptionmode="Always" %>
+<%@ page language="VB" enableeventvalidation="true" autoeventwireup="false" codebehind="setexpirydate.aspx.vb" inherits="admin_privilegedaccounts_setexpirydate" %>
 
 <!DOCTYPE html>
 
