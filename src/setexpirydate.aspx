@@ -36,6 +36,16 @@
         </style>
     </telerik:RadCodeBlock>
     <telerik:RadCodeBlock ID="RadCodeBlock1" runat="server">
+        <script type="text/javascript">
+            function initiateSave() {
+                __doPostBack('<%= SaveChangesButton.UniqueID %>', '');
+                return false;
+            }
+
+            function Cancel_Clicked() {
+                GetRadWindow().close();
+            }
+        </script>
     </telerik:RadCodeBlock>
 </head>
 <body>
