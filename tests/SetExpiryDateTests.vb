@@ -24,8 +24,9 @@ Public Class SetExpiryDateTests
         Return Http.PostAsync("setexpirydate.aspx", New Net.Http.FormUrlEncodedContent(fields)).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    Private Shared Function ChooseIn() As String
-        Return PostBack(GetPage(), "TimeBasedRadioList$1", ("TimeBasedRadioList", "Expires_In"))
+    ''' <summary>Opens the page and chooses the option at the given index, as clicking it does.</summary>
+    Private Shared Function Choose(ByVal index As Integer, ByVal value As String) As String
+        Return PostBack(GetPage(), "TimeBasedRadioList$" & index, ("TimeBasedRadioList", value))
     End Function
 
     ''' <summary>The argument the page closes its dialog window with, or Nothing.</summary>
@@ -59,7 +60,7 @@ Public Class SetExpiryDateTests
 
     <Fact>
     Public Sub ChoosingInEnablesTheNumbersAndDisablesDateAndTime()
-        Dim html = ChooseIn()
+        Dim html = Choose(1, "Expires_In")
         For Each id In NumberIds
             Assert.DoesNotContain("disabled", InputTag(html, id))
         Next
@@ -71,7 +72,7 @@ Public Class SetExpiryDateTests
     <Fact>
     Public Sub SavingInHandsBackNowPlusTheDaysHoursAndMinutes()
         Dim expected = Date.Now.AddDays(1).AddHours(2).AddMinutes(3)
-        Dim argument = Regex.Match(HandedBack(PostBack(ChooseIn(), "SaveChangesButton", ("TBA_Expires_In_Days", "1"), ("TBA_Expires_In_Hours", "2"), ("TBA_Expires_In_Minutes", "3"))), "^\{ type: 'Expires_In', expiry: '(.+)' \}$")
+        Dim argument = Regex.Match(HandedBack(PostBack(Choose(1, "Expires_In"), "SaveChangesButton", ("TBA_Expires_In_Days", "1"), ("TBA_Expires_In_Hours", "2"), ("TBA_Expires_In_Minutes", "3"))), "^\{ type: 'Expires_In', expiry: '(.+)' \}$")
         Assert.True(argument.Success)
         Assert.InRange(Date.Parse(argument.Groups(1).Value) - expected, TimeSpan.FromMinutes(-1), TimeSpan.FromMinutes(1))
     End Sub
@@ -84,7 +85,7 @@ Public Class SetExpiryDateTests
 
     <Fact>
     Public Sub SavingNeverHandsBackNoTime()
-        Dim html = PostBack(PostBack(GetPage(), "TimeBasedRadioList$0", ("TimeBasedRadioList", "Expires_Never")), "SaveChangesButton")
+        Dim html = PostBack(Choose(0, "Expires_Never"), "SaveChangesButton")
         Assert.Equal("{ type: 'Expires_Never', expiry: '' }", HandedBack(html))
     End Sub
 
@@ -93,7 +94,7 @@ Public Class SetExpiryDateTests
         Dim noDate = PostBack(GetPage(), "SaveChangesButton")
         Assert.Null(HandedBack(noDate))
         Assert.Contains("alert('Please choose a date.')", noDate)
-        Dim negative = PostBack(ChooseIn(), "SaveChangesButton", ("TBA_Expires_In_Hours", "-1"))
+        Dim negative = PostBack(Choose(1, "Expires_In"), "SaveChangesButton", ("TBA_Expires_In_Hours", "-1"))
         Assert.Null(HandedBack(negative))
         Assert.Contains("alert('Days, hours and minutes must each be a whole number of zero or more.')", negative)
     End Sub
